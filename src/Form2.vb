@@ -378,9 +378,9 @@ Public Class Form2
             If Array2(J).Length >= Array(0).Length Then
 
                 Feldzaehlerstring = Array(1)
-                ' The word "count" makes the inserted text a running [Number n"] tag that starts
+                ' The word "count" makes the inserted text a running [Number "n"] tag that starts
                 ' at 1.
-                If Array(1) = "count" Then Feldzaehlerstring = "[Number " & Feldzaehler.ToString & Chr(34) & "]"
+                If Array(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler.ToString & Chr(34) & "]"
 
                 If Array(0) = Array2(J).Substring(0, Array(0).Length) Then
 
