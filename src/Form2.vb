@@ -94,13 +94,13 @@ Public Class Form2
                     Next
 
                     Dateiinhalt += vbCrLf
-                    sw.WriteLine(Dateiinhalt)
                 End If
                 System.Windows.Forms.Application.DoEvents()
             Loop
             TextBox1.Text = Feldteil
             LabelFields.Text = FelderzahlDat
             TextBox2.Text = Dateiinhalt
+            sw.Write(Dateiinhalt)
             fs.Close()
             sw.Close()
             fss.Close()

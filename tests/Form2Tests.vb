@@ -24,7 +24,8 @@ Public Class Form2Tests
         File.WriteAllText(data, "Carlsen;Anand;1-0" & vbCrLf & vbCrLf & "So;Ding" & vbCrLf)
         Using f = Shown()
             f.TextBoxDatenfile.Text = data
-            f.TextBoxOutput.Text = Path.GetTempFileName()
+            Dim output = Path.GetTempFileName()
+            f.TextBoxOutput.Text = output
             f.TextBoxFieldDefinition.Text = "1:[White """ & vbCrLf & "3:[Result """ & vbCrLf & "0:[Event ""Club""]"
             f.ButtonLoadConvert.PerformClick()
             Assert.Equal({"CARLSEN;ANAND;1-0", "SO;DING", ""}, f.TextBox1.Lines)
@@ -32,6 +33,7 @@ Public Class Form2Tests
                           "[White ""SO""]", "[Result """, "[Event ""Club""]", "", ""}, f.TextBox2.Lines)
             Assert.Equal("3", f.LabelDatasets.Text)
             Assert.Equal("2", f.LabelFields.Text)
+            Assert.Equal(f.TextBox2.Text, File.ReadAllText(output))
         End Using
     End Sub
 
