@@ -425,7 +425,7 @@ Public Class Form2
         Dim Dateisatz As Integer
         Dim Algorithmus As Single
         Dim dateiinhalt As String
-        Dim Divisor As Integer
+        Dim Divisor As Single
 
 
         Array = TextBoxFieldDefinition.Lines

@@ -100,6 +100,10 @@ Public Class Form2Tests
             f.TextBoxFieldDefinition.Text = "1;0;1" & vbCrLf & "1;2;1"
             f.ButtonMelt.PerformClick()
             Assert.Equal({"5", "7", ""}, f.TextBox2.Lines)
+            f.TextBox1.Text = "4;8"
+            f.TextBoxFieldDefinition.Text = "0;0" & vbCrLf & "0.5;0.5"
+            f.ButtonMelt.PerformClick()
+            Assert.Equal({"6", ""}, f.TextBox2.Lines)
         End Using
     End Sub
 End Class
