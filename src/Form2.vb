@@ -302,10 +302,10 @@ Public Class Form2
                     NewString = "0"
                     uebereinstimmen = 0
                     PositionImFeld = 0
-                    ' The value is taken two fields after the matched name, so each name needs at
-                    ' least two fields after it. When a name occurs more than once, the last match
-                    ' wins.
-                    For P = 0 To FelderzahlDat - 1
+                    ' The value is taken two fields after the matched name, so a name in the
+                    ' record's last two fields is not matched. When a name occurs more than once,
+                    ' the last match wins.
+                    For P = 0 To FelderzahlDat - 3
                         If Array2(I).ToUpper = Datenfelder(P) Then
                             uebereinstimmen += 1
                             PositionImFeld = P

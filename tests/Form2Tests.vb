@@ -76,10 +76,10 @@ Public Class Form2Tests
     <Fact>
     Public Sub ToNetGivesValuesAndFirstHalfFlags()
         Using f = Shown()
-            f.TextBox2.Text = "a;x;1;b;y;2" & vbCrLf & vbCrLf & "c;p;7" & vbCrLf
+            f.TextBox2.Text = "a;x;1;b;y;2" & vbCrLf & vbCrLf & "c;p;7" & vbCrLf & "b;q;3;a" & vbCrLf
             f.TextBoxFieldDefinition.Text = "a" & vbCrLf & "b" & vbCrLf & "c"
             f.ButtonToNet.PerformClick()
-            Assert.Equal({"1;2;0;1;0;0", "0;0;7;0;0;1", ""}, f.TextBox3.Lines)
+            Assert.Equal({"1;2;0;1;0;0", "0;0;7;0;0;1", "0;3;0;0;1;0", ""}, f.TextBox3.Lines)
         End Using
     End Sub
 
