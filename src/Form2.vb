@@ -56,54 +56,57 @@ Public Class Form2
             Array = TextBoxFieldDefinition.Lines
             FelderzahlDef = Array.Length
             TextBox1.Text = ""
-            Do While Not sr.Peek = -1
-                Dateisatz += 1
-                LabelDatasets.Text = Dateisatz
+            Try
+                Do While Not sr.Peek = -1
+                    Dateisatz += 1
+                    LabelDatasets.Text = Dateisatz
 
-                txt = sr.ReadLine()
+                    txt = sr.ReadLine()
 
-                ' Upper-casing happens before the split, so stored values and the separator are
-                ' matched in upper case.
-                txt = txt.ToUpper
-                If txt <> "" Then
+                    ' Upper-casing happens before the split, so stored values and the separator are
+                    ' matched in upper case.
+                    txt = txt.ToUpper
+                    If txt <> "" Then
 
-                    Feldteil += txt & vbCrLf
+                        Feldteil += txt & vbCrLf
 
-                    ' With an empty separator, Split returns the whole line as a single field.
-                    Datenfelder = Split(txt, TextBoxSeperator.Text)
+                        ' With an empty separator, Split returns the whole line as a single field.
+                        Datenfelder = Split(txt, TextBoxSeperator.Text)
 
-                    FelderzahlDat = Datenfelder.Length
+                        FelderzahlDat = Datenfelder.Length
 
 
-                    For I = 0 To FelderzahlDef - 1
-                        ' Here a field number beyond the record still writes the prefix alone,
-                        ' unlike the paste-based conversion. A non-numeric field number throws
-                        ' when it is compared.
-                        Definitionsfelder = Split(Array(I), ":")
-                        Feldpointer = -1
-                        If FelderzahlDat > Definitionsfelder(0) - 1 Then
-                            Feldpointer = Definitionsfelder(0) - 1
-                        End If
+                        For I = 0 To FelderzahlDef - 1
+                            ' Here a field number beyond the record still writes the prefix alone,
+                            ' unlike the paste-based conversion. A non-numeric field number throws
+                            ' when it is compared.
+                            Definitionsfelder = Split(Array(I), ":")
+                            Feldpointer = -1
+                            If FelderzahlDat > Definitionsfelder(0) - 1 Then
+                                Feldpointer = Definitionsfelder(0) - 1
+                            End If
 
-                        If (Feldpointer > -1) Then
-                            Dateiinhalt = Dateiinhalt & Definitionsfelder(1) & Datenfelder(Feldpointer) & Chr(34) & "]" & vbCrLf
-                        End If
-                        If (Feldpointer < 0) Then
-                            Dateiinhalt += Definitionsfelder(1) & "" & vbCrLf
-                        End If
-                    Next
+                            If (Feldpointer > -1) Then
+                                Dateiinhalt = Dateiinhalt & Definitionsfelder(1) & Datenfelder(Feldpointer) & Chr(34) & "]" & vbCrLf
+                            End If
+                            If (Feldpointer < 0) Then
+                                Dateiinhalt += Definitionsfelder(1) & "" & vbCrLf
+                            End If
+                        Next
 
-                    Dateiinhalt += vbCrLf
-                End If
-                System.Windows.Forms.Application.DoEvents()
-            Loop
-            TextBox1.Text = Feldteil
-            LabelFields.Text = FelderzahlDat
-            TextBox2.Text = Dateiinhalt
-            sw.Write(Dateiinhalt)
-            fs.Close()
-            sw.Close()
-            fss.Close()
+                        Dateiinhalt += vbCrLf
+                    End If
+                    System.Windows.Forms.Application.DoEvents()
+                Loop
+                TextBox1.Text = Feldteil
+                LabelFields.Text = FelderzahlDat
+                TextBox2.Text = Dateiinhalt
+                sw.Write(Dateiinhalt)
+            Finally
+                fs.Close()
+                sw.Close()
+                fss.Close()
+            End Try
 
 
             Beep()
