@@ -9,7 +9,7 @@ Public Class Form2
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles ButtonDateiauswahl.Click
+    Private Sub ButtonDateiauswahl_Click(sender As Object, e As EventArgs) Handles ButtonDateiauswahl.Click
         Dim dlgOpenFile As OpenFileDialog
         Dim strFileName As String
         dlgOpenFile = New OpenFileDialog()
@@ -26,7 +26,7 @@ Public Class Form2
         TextBoxDatenfile.Text = ListBox1.SelectedItem.ToString
     End Sub
 
-    Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles ButtonLoadConvert.Click
+    Private Sub ButtonLoadConvert_Click(sender As Object, e As EventArgs) Handles ButtonLoadConvert.Click
         TextBox2.Text = ""
         Dim FelderzahlDat As Integer
         Dim Dateisatz As Integer
@@ -120,7 +120,7 @@ Public Class Form2
 
     End Sub
 
-    Private Sub ButtonConvert_Click(sender As Object, e As EventArgs)
+    Private Sub LoadDataFile(sender As Object, e As EventArgs)
         Dim FelderzahlDat As Integer
         Dim Dateisatz As Integer
         Dim fs As FileStream
@@ -154,7 +154,7 @@ Public Class Form2
 
     End Sub
 
-    Private Sub Button1_Click_2(sender As Object, e As EventArgs) Handles ButtonConvert.Click
+    Private Sub ButtonConvert_Click(sender As Object, e As EventArgs) Handles ButtonConvert.Click
         Dim FelderzahlDat As Integer
         Dim Dateisatz As Integer
         Dim FelderzahlDef As Integer
@@ -214,7 +214,7 @@ Public Class Form2
         Beep()
     End Sub
 
-    Private Sub Button1_Click_3(sender As Object, e As EventArgs) Handles ButtonPgnClean.Click
+    Private Sub ButtonPgnClean_Click(sender As Object, e As EventArgs) Handles ButtonPgnClean.Click
         Dim FelderzahlDat As Integer
         Dim Dateisatz As Integer
         Dim FelderzahlDef As Integer
@@ -357,7 +357,7 @@ Public Class Form2
         Next
     End Sub
 
-    Private Sub ButtonPgnChange_Click(sender As Object, e As EventArgs) Handles ButtonPgnAdd.Click
+    Private Sub ButtonPgnAdd_Click(sender As Object, e As EventArgs) Handles ButtonPgnAdd.Click
         Dim FelderzahlDef As Integer
         Dim FelderzahlDat As Integer
         Dim J As Integer
