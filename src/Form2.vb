@@ -42,7 +42,7 @@ Public Class Form2
         Dim Definitionsfelder() As String
         Dim Datenfelder() As String
         Dim Dateiinhalt As String
-        Dim Array As String()
+        Dim Definitionszeilen As String()
 
         If My.Computer.FileSystem.FileExists(TextBoxDatenfile.Text) Then
             ' The output file is emptied before any record is read, so a failed run leaves it
@@ -53,8 +53,8 @@ Public Class Form2
             sr = New StreamReader(fs)
             fss = New FileStream(TextBoxOutput.Text, FileMode.Create)
             sw = New StreamWriter(fss)
-            Array = TextBoxFieldDefinition.Lines
-            FelderzahlDef = Array.Length
+            Definitionszeilen = TextBoxFieldDefinition.Lines
+            FelderzahlDef = Definitionszeilen.Length
             TextBox1.Text = ""
             Try
                 Do While Not sr.Peek = -1
@@ -80,7 +80,7 @@ Public Class Form2
                             ' Here a field number beyond the record still writes the prefix alone,
                             ' unlike the paste-based conversion. A non-numeric field number throws
                             ' when it is compared.
-                            Definitionsfelder = Split(Array(I), ":")
+                            Definitionsfelder = Split(Definitionszeilen(I), ":")
                             Feldpointer = -1
                             If FelderzahlDat > Definitionsfelder(0) - 1 Then
                                 Feldpointer = Definitionsfelder(0) - 1
@@ -163,20 +163,20 @@ Public Class Form2
         Dim J As Integer
         Dim Satzpointer As Integer
         Dim Feldname As String
-        Dim Array As String()
-        Dim Array2 As String()
+        Dim Definitionszeilen As String()
+        Dim Datenzeilen As String()
         Dim Datenfelder() As String
         Dim Dateiinhalt As String
         Dim Felder() As String
 
 
-        Array = TextBoxFieldDefinition.Lines
-        FelderzahlDef = Array.Length
-        Array2 = TextBox1.Lines
-        For J = 0 To Array2.Length - 1
+        Definitionszeilen = TextBoxFieldDefinition.Lines
+        FelderzahlDef = Definitionszeilen.Length
+        Datenzeilen = TextBox1.Lines
+        For J = 0 To Datenzeilen.Length - 1
             Dateisatz += 1
             LabelDatasets.Text = Dateisatz
-            txt = Array2(J)
+            txt = Datenzeilen(J)
 
             If txt <> "" Then
 
@@ -186,7 +186,7 @@ Public Class Form2
                 FelderzahlDat = Datenfelder.Length
 
                 For I = 0 To FelderzahlDef - 1
-                    Felder = Split(Array(I), ":")
+                    Felder = Split(Definitionszeilen(I), ":")
 
                     Satzpointer = -2
                     Feldname = Felder(0)
@@ -221,7 +221,7 @@ Public Class Form2
         Dim Feldteil As String
         Dim I As Integer
         Dim J As Integer
-        Dim Array2 As String()
+        Dim Datenzeilen As String()
         Dim uebereinstimmen As Integer
         Dim Ausgabedatei As String
 
@@ -232,12 +232,12 @@ Public Class Form2
         Dim fs As FileStream = File.Create(Ausgabedatei)
         fs.Close()
         Dim outStream As StreamWriter = New StreamWriter(Ausgabedatei, True)
-        Array2 = TextBox1.Lines
-        FelderzahlDat = Array2.Length
+        Datenzeilen = TextBox1.Lines
+        FelderzahlDat = Datenzeilen.Length
         Feldteil = TextBoxFieldDefinition.Text
         FelderzahlDef = Feldteil.Length
 
-        For J = 0 To Array2.Length - 1
+        For J = 0 To Datenzeilen.Length - 1
             Dateisatz += 1
             ' The label and message pump are updated only every 1000 lines to keep large inputs
             ' fast.
@@ -251,17 +251,17 @@ Public Class Form2
             ' case-sensitively. Shorter lines are always kept. An empty definition drops every
             ' line.
             For I = 0 To FelderzahlDef - 1
-                If (Array2(J).Length < FelderzahlDef) Then
+                If (Datenzeilen(J).Length < FelderzahlDef) Then
                     uebereinstimmen = 1
                     Exit For
                 End If
-                If (Array2(J)(I) <> Feldteil(I)) Then
+                If (Datenzeilen(J)(I) <> Feldteil(I)) Then
                     uebereinstimmen = 1
                     Exit For
                 End If
             Next
             If (uebereinstimmen = 1) Then
-                outStream.Write(Array2(J) & vbCrLf)
+                outStream.Write(Datenzeilen(J) & vbCrLf)
             End If
         Next
         outStream.Close()
@@ -275,15 +275,15 @@ Public Class Form2
         Dim FelderzahlDef As Integer
         Dim I As Integer
         Dim J As Integer
-        Dim Array As String()
-        Dim Array2 As String()
+        Dim Datenzeilen As String()
+        Dim Definitionszeilen As String()
         Dim Datenfelder() As String
         Dim PositionImFeld As Integer
 
-        Array = TextBox2.Lines
-        FelderzahlDat = Array.Length
-        Array2 = TextBoxFieldDefinition.Lines
-        FelderzahlDef = Array2.Length
+        Datenzeilen = TextBox2.Lines
+        FelderzahlDat = Datenzeilen.Length
+        Definitionszeilen = TextBoxFieldDefinition.Lines
+        FelderzahlDef = Definitionszeilen.Length
         Dim uebereinstimmen As Integer
         Dim Netzdatei As String
         Dim Netzdatei2 As String
@@ -292,7 +292,7 @@ Public Class Form2
 
         For J = 0 To FelderzahlDat - 1
             LabelDatasets2.Text = J + 1
-            Text = Array(J).ToUpper
+            Text = Datenzeilen(J).ToUpper
             If Text <> "" Then
 
                 Datenfelder = Split(Text, TextBoxSeperator.Text)
@@ -309,7 +309,7 @@ Public Class Form2
                     ' record's last two fields is not matched. When a name occurs more than once,
                     ' the last match wins.
                     For P = 0 To FelderzahlDat - 3
-                        If Array2(I).ToUpper = Datenfelder(P) Then
+                        If Definitionszeilen(I).ToUpper = Datenfelder(P) Then
                             uebereinstimmen += 1
                             PositionImFeld = P
                             NewString = Datenfelder(P + 2)
@@ -361,31 +361,31 @@ Public Class Form2
         Dim FelderzahlDef As Integer
         Dim FelderzahlDat As Integer
         Dim J As Integer
-        Dim Array As String()
-        Dim Array2 As String()
+        Dim Definitionszeilen As String()
+        Dim Datenzeilen As String()
         Dim Dateiinhalt As String
         Dim Feldzaehler As Integer
         Dim Feldzaehlerstring As String
 
 
-        Array = TextBoxFieldDefinition.Lines
-        FelderzahlDef = Array.Length
-        Array2 = TextBox1.Lines
-        FelderzahlDat = Array2.Length
+        Definitionszeilen = TextBoxFieldDefinition.Lines
+        FelderzahlDef = Definitionszeilen.Length
+        Datenzeilen = TextBox1.Lines
+        FelderzahlDat = Datenzeilen.Length
         Feldzaehler = 1
 
         For J = 0 To FelderzahlDat - 1
             LabelDatasets.Text = J + 1
 
-            Dateiinhalt += Array2(J) & vbCrLf
-            If Array2(J).Length >= Array(0).Length Then
+            Dateiinhalt += Datenzeilen(J) & vbCrLf
+            If Datenzeilen(J).Length >= Definitionszeilen(0).Length Then
 
-                Feldzaehlerstring = Array(1)
+                Feldzaehlerstring = Definitionszeilen(1)
                 ' The word "count" makes the inserted text a running [Number "n"] tag that starts
                 ' at 1.
-                If Array(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler.ToString & Chr(34) & "]"
+                If Definitionszeilen(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler.ToString & Chr(34) & "]"
 
-                If Array(0) = Array2(J).Substring(0, Array(0).Length) Then
+                If Definitionszeilen(0) = Datenzeilen(J).Substring(0, Definitionszeilen(0).Length) Then
 
                     Dateiinhalt += Feldzaehlerstring & vbCrLf
                     Feldzaehler += 1
@@ -416,8 +416,8 @@ Public Class Form2
     End Sub
 
     Private Sub ButtonMelt_Click(sender As Object, e As EventArgs) Handles ButtonMelt.Click
-        Dim Array As String()
-        Dim Array2 As String()
+        Dim Definitionszeilen As String()
+        Dim Datenzeilen As String()
         Dim Testarray() As String
         Dim Datenfelder() As String
         Dim Definitionsfelder() As String
@@ -431,15 +431,15 @@ Public Class Form2
         Dim Divisor As Single
 
 
-        Array = TextBoxFieldDefinition.Lines
-        Testarray = Split(Array(0), TextBoxSeperator.Text)
-        Definitionsfelder = Split(Array(1), TextBoxSeperator.Text)
-        Array2 = TextBox1.Lines
-        FelderzahlDat = Array2.Length
+        Definitionszeilen = TextBoxFieldDefinition.Lines
+        Testarray = Split(Definitionszeilen(0), TextBoxSeperator.Text)
+        Definitionsfelder = Split(Definitionszeilen(1), TextBoxSeperator.Text)
+        Datenzeilen = TextBox1.Lines
+        FelderzahlDat = Datenzeilen.Length
         For J = 0 To FelderzahlDat - 1
             Dateisatz += 1
             LabelDatasets.Text = Dateisatz
-            Datenfelder = Split(Array2(J), TextBoxSeperator.Text)
+            Datenfelder = Split(Datenzeilen(J), TextBoxSeperator.Text)
             FelderzahlDef = Datenfelder.Length
 
             Divisor = 0
