@@ -140,10 +140,10 @@ Public Class Form2
 
             Feldteil += txt & vbCrLf
 
-            Dim MyString As String()
-            MyString = Split(txt, TextBoxSeperator.Text)
+            Dim Datenfelder As String()
+            Datenfelder = Split(txt, TextBoxSeperator.Text)
 
-            FelderzahlDat = MyString.Length
+            FelderzahlDat = Datenfelder.Length
 
             Application.DoEvents()
         Loop
@@ -287,22 +287,22 @@ Public Class Form2
         Dim uebereinstimmen As Integer
         Dim Netzdatei As String
         Dim Netzdatei2 As String
-        Dim Text As String
-        Dim NewString As String
+        Dim txt As String
+        Dim Wert As String
 
         For J = 0 To FelderzahlDat - 1
             LabelDatasets2.Text = J + 1
-            Text = Datenzeilen(J).ToUpper
-            If Text <> "" Then
+            txt = Datenzeilen(J).ToUpper
+            If txt <> "" Then
 
-                Datenfelder = Split(Text, TextBoxSeperator.Text)
+                Datenfelder = Split(txt, TextBoxSeperator.Text)
                 ' Reusing this variable does not change the outer loop, because a For loop reads
                 ' its upper bound once when the loop starts.
                 FelderzahlDat = Datenfelder.Length
 
                 For I = 0 To FelderzahlDef - 1
 
-                    NewString = "0"
+                    Wert = "0"
                     uebereinstimmen = 0
                     PositionImFeld = 0
                     ' The value is taken two fields after the matched name, so a name in the
@@ -312,7 +312,7 @@ Public Class Form2
                         If Definitionszeilen(I).ToUpper = Datenfelder(P) Then
                             uebereinstimmen += 1
                             PositionImFeld = P
-                            NewString = Datenfelder(P + 2)
+                            Wert = Datenfelder(P + 2)
                         End If
                     Next
                     If uebereinstimmen = 0 Then
@@ -329,7 +329,7 @@ Public Class Form2
                     ' example, with 6 fields the half is 3, so a match at position 2 gives 1 and a
                     ' match at position 4 gives 0. A missing name also gives 0.
                     If uebereinstimmen > 0 And PositionImFeld < Int(FelderzahlDat / 2) Then
-                        Netzdatei += NewString & ";"
+                        Netzdatei += Wert & ";"
                         If I < FelderzahlDef - 1 Then
                             Netzdatei2 += "1" & ";"
                         End If
@@ -338,7 +338,7 @@ Public Class Form2
                         End If
                     End If
                     If uebereinstimmen > 0 And PositionImFeld >= Int(FelderzahlDat / 2) Then
-                        Netzdatei += NewString & ";"
+                        Netzdatei += Wert & ";"
                         If I < FelderzahlDef - 1 Then
                             Netzdatei2 += "0" & ";"
                         End If
@@ -418,21 +418,21 @@ Public Class Form2
     Private Sub ButtonMelt_Click(sender As Object, e As EventArgs) Handles ButtonMelt.Click
         Dim Definitionszeilen As String()
         Dim Datenzeilen As String()
-        Dim Testarray() As String
+        Dim Offsetfelder() As String
         Dim Datenfelder() As String
         Dim Definitionsfelder() As String
-        Dim FelderzahlDef As Integer
+        Dim Felderzahl As Integer
         Dim FelderzahlDat As Integer
         Dim I As Integer
         Dim J As Integer
         Dim Dateisatz As Integer
-        Dim Algorithmus As Single
+        Dim Summe As Single
         Dim dateiinhalt As String
         Dim Divisor As Single
 
 
         Definitionszeilen = TextBoxFieldDefinition.Lines
-        Testarray = Split(Definitionszeilen(0), TextBoxSeperator.Text)
+        Offsetfelder = Split(Definitionszeilen(0), TextBoxSeperator.Text)
         Definitionsfelder = Split(Definitionszeilen(1), TextBoxSeperator.Text)
         Datenzeilen = TextBox1.Lines
         FelderzahlDat = Datenzeilen.Length
@@ -440,20 +440,20 @@ Public Class Form2
             Dateisatz += 1
             LabelDatasets.Text = Dateisatz
             Datenfelder = Split(Datenzeilen(J), TextBoxSeperator.Text)
-            FelderzahlDef = Datenfelder.Length
+            Felderzahl = Datenfelder.Length
 
             Divisor = 0
-            Algorithmus = 0
-            For I = 0 To FelderzahlDef - 1
+            Summe = 0
+            For I = 0 To Felderzahl - 1
                 ' Empty fields count toward neither the sum nor the divisor. A record with no
                 ' filled fields divides 0 by 0 and yields NaN.
                 If Not (Datenfelder(I) = "") Then
 
-                    Algorithmus += (CSng(Datenfelder(I)) + CSng(Testarray(I))) * CSng(Definitionsfelder(I))
+                    Summe += (CSng(Datenfelder(I)) + CSng(Offsetfelder(I))) * CSng(Definitionsfelder(I))
                     Divisor += CSng(Definitionsfelder(I))
                 End If
             Next
-            dateiinhalt = dateiinhalt & (Algorithmus / Divisor).ToString & vbCrLf
+            dateiinhalt = dateiinhalt & (Summe / Divisor).ToString & vbCrLf
             Application.DoEvents()
         Next
 
