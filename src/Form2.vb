@@ -11,14 +11,12 @@ Public Class Form2
 
     Private Sub ButtonDateiauswahl_Click(sender As Object, e As EventArgs) Handles ButtonDateiauswahl.Click
         Dim dlgOpenFile As OpenFileDialog
-        Dim strFileName As String
         dlgOpenFile = New OpenFileDialog()
         dlgOpenFile.InitialDirectory = "c:\"
         dlgOpenFile.Filter = "Alle Dateien (*.*)| *.*"
         If dlgOpenFile.ShowDialog = DialogResult.OK Then
-            strFileName = dlgOpenFile.FileName
             ' Each pick adds one path, and the same file can be listed more than once.
-            ListBox1.Items.Add(strFileName)
+            ListBox1.Items.Add(dlgOpenFile.FileName)
         End If
     End Sub
 
@@ -90,7 +88,7 @@ Public Class Form2
                                 Dateiinhalt = Dateiinhalt & Definitionsfelder(1) & Datenfelder(Feldpointer) & Chr(34) & "]" & vbCrLf
                             End If
                             If (Feldpointer < 0) Then
-                                Dateiinhalt += Definitionsfelder(1) & "" & vbCrLf
+                                Dateiinhalt += Definitionsfelder(1) & vbCrLf
                             End If
                         Next
 
@@ -162,7 +160,6 @@ Public Class Form2
         Dim I As Integer
         Dim J As Integer
         Dim Satzpointer As Integer
-        Dim Feldname As String
         Dim Definitionszeilen As String()
         Dim Datenzeilen As String()
         Dim Datenfelder() As String
@@ -189,7 +186,6 @@ Public Class Form2
                     Felder = Split(Definitionszeilen(I), ":")
 
                     Satzpointer = -2
-                    Feldname = Felder(0)
 
 
                     ' Each definition line is "N:prefix", where N is a 1-based field number. If N
@@ -358,7 +354,6 @@ Public Class Form2
     End Sub
 
     Private Sub ButtonPgnAdd_Click(sender As Object, e As EventArgs) Handles ButtonPgnAdd.Click
-        Dim FelderzahlDef As Integer
         Dim FelderzahlDat As Integer
         Dim J As Integer
         Dim Definitionszeilen As String()
@@ -369,7 +364,6 @@ Public Class Form2
 
 
         Definitionszeilen = TextBoxFieldDefinition.Lines
-        FelderzahlDef = Definitionszeilen.Length
         Datenzeilen = TextBox1.Lines
         FelderzahlDat = Datenzeilen.Length
         Feldzaehler = 1
@@ -383,7 +377,7 @@ Public Class Form2
                 Feldzaehlerstring = Definitionszeilen(1)
                 ' The word "count" makes the inserted text a running [Number "n"] tag that starts
                 ' at 1.
-                If Definitionszeilen(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler.ToString & Chr(34) & "]"
+                If Definitionszeilen(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler & Chr(34) & "]"
 
                 If Definitionszeilen(0) = Datenzeilen(J).Substring(0, Definitionszeilen(0).Length) Then
 
