@@ -85,7 +85,7 @@ Public Class Form2
                             End If
 
                             If (Feldpointer > -1) Then
-                                Dateiinhalt = Dateiinhalt & Definitionsfelder(1) & Datenfelder(Feldpointer) & Chr(34) & "]" & vbCrLf
+                                Dateiinhalt = Dateiinhalt & Definitionsfelder(1) & Datenfelder(Feldpointer) & ControlChars.Quote & "]" & vbCrLf
                             End If
                             If (Feldpointer < 0) Then
                                 Dateiinhalt += Definitionsfelder(1) & vbCrLf
@@ -194,10 +194,10 @@ Public Class Form2
                     If (FelderzahlDat >= Felder(0)) Then Satzpointer = Felder(0)
                     If (Satzpointer > 0) Then
                         ' For example, "3:[White \"" applied to a;b;c produces [White "c"].
-                        Dateiinhalt += Felder(1) & Datenfelder(Satzpointer - 1) & Chr(34) & "]" & vbCrLf
+                        Dateiinhalt += Felder(1) & Datenfelder(Satzpointer - 1) & ControlChars.Quote & "]" & vbCrLf
                     End If
                     If (Satzpointer = 0) Then
-                        Dateiinhalt += Felder(1) & Chr(34) & "]" & vbCrLf
+                        Dateiinhalt += Felder(1) & ControlChars.Quote & "]" & vbCrLf
                     End If
 
                 Next
@@ -377,7 +377,7 @@ Public Class Form2
                 Feldzaehlerstring = Definitionszeilen(1)
                 ' The word "count" makes the inserted text a running [Number "n"] tag that starts
                 ' at 1.
-                If Definitionszeilen(1) = "count" Then Feldzaehlerstring = "[Number " & Chr(34) & Feldzaehler & Chr(34) & "]"
+                If Definitionszeilen(1) = "count" Then Feldzaehlerstring = "[Number " & ControlChars.Quote & Feldzaehler & ControlChars.Quote & "]"
 
                 If Definitionszeilen(0) = Datenzeilen(J).Substring(0, Definitionszeilen(0).Length) Then
 
@@ -395,7 +395,7 @@ Public Class Form2
 
     Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton1.CheckedChanged
         If RadioButton1.Checked Then
-            TextBoxSeperator.Text = Chr(9)
+            TextBoxSeperator.Text = vbTab
             RadioButton2.Checked = False
         End If
     End Sub
